@@ -32,7 +32,7 @@ Friend Module CipherModule
                 l_iKeyBytesSize = iKeySize / 8
                 Dim l_btKeyBytes As Byte() = l_objPassword.GetBytes(l_iKeyBytesSize)
                 Dim l_objSymmetricKey As New RijndaelManaged()
-                l_objSymmetricKey.Mode = Security.Cryptography.CipherMode.CBC
+                l_objSymmetricKey.Mode = CipherMode.CBC
                 Dim l_objEncryptor As ICryptoTransform = l_objSymmetricKey.CreateEncryptor(l_btKeyBytes, l_btInitVectorBytes)
                 Dim l_objMemoryStream As New MemoryStream()
                 Dim l_objCryptoStream As New CryptoStream(l_objMemoryStream, l_objEncryptor, CryptoStreamMode.Write)
@@ -65,7 +65,7 @@ Friend Module CipherModule
                 Dim l_iKeyBytesSize As Integer = iKeySize / 8
                 Dim l_btKeyBytes As Byte() = l_objPassword.GetBytes(l_iKeyBytesSize)
                 Dim l_objSymmetricKey As New RijndaelManaged()
-                l_objSymmetricKey.Mode = Security.Cryptography.CipherMode.CBC
+                l_objSymmetricKey.Mode = CipherMode.CBC
                 Dim l_objDecryptor As ICryptoTransform = l_objSymmetricKey.CreateDecryptor(l_btKeyBytes, l_btInitVectorBytes)
                 Dim l_objMemoryStream As New MemoryStream(l_btCipherTextBytes)
                 Dim l_objCryptoStream As New CryptoStream(l_objMemoryStream, l_objDecryptor, CryptoStreamMode.Read)
