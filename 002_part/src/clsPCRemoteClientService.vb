@@ -184,6 +184,7 @@ Public NotInheritable Class WakeOnLanClient
 
             Dim oSocket As Socket
             oSocket = New Socket(p_oIPEndPoint.AddressFamily, SocketType.Dgram, ProtocolType.Udp)
+            oSocket.EnableBroadcast = True
             oSocket.Connect(p_oIPEndPoint)
 
             l_intRet = oSocket.Send(p_abyMessage, 0, p_abyMessage.Length, SocketFlags.None)
