@@ -20,6 +20,7 @@ public class MySettingsTests {
             MySettings.Default.Reload();
             Assert.Equal(8080, MySettings.Default.HTTPPort);
             Assert.Equal("feet", MySettings.Default.Measure);
+            Assert.Equal("0", MySettings.Default.ApplicationVersion);
         } finally {
             MySettings.Default.Reset();
         }
