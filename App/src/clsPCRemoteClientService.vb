@@ -87,7 +87,7 @@ End Module
 Public NotInheritable Class WakeOnLanClient
 
     Private m_oIPEndPoint As IPEndPoint
-    Private m_abyMagicPacket As Byte()
+    Private m_abyMacAddress As Byte()
     Private m_intSendResult As Integer = 0
     Private m_stTraceInfo As String
 
@@ -115,7 +115,7 @@ Public NotInheritable Class WakeOnLanClient
         Dim oSB As New StringBuilder()
         Dim byMac As Byte
 
-        For Each byMac In m_abyMagicPacket
+        For Each byMac In m_abyMacAddress
             oSB.Append("-"c)
             oSB.Append(byMac.ToString("X2"))
         Next
@@ -135,7 +135,7 @@ Public NotInheritable Class WakeOnLanClient
             End If
             l_abyMacBytes(l_abyMacBytes.GetUpperBound(0)) = Byte.Parse(l_strEach, Globalization.NumberStyles.HexNumber)
         Next
-        m_abyMagicPacket = l_abyMacBytes
+        m_abyMacAddress = l_abyMacBytes
     End Sub
 
     Public Function GetLastSentBytes() As Integer
@@ -164,10 +164,10 @@ Public NotInheritable Class WakeOnLanClient
                 Next l_intIndex
             Next l_intRowIndex
 
-            Dim l_abyMac As Byte
-            For Each l_abyMac In l_abyMagicPacket
+            Dim l_byEach As Byte
+            For Each l_byEach In l_abyMagicPacket
                 l_oSB.Append("-"c)
-                l_oSB.Append(l_abyMac.ToString("X2"))
+                l_oSB.Append(l_byEach.ToString("X2"))
             Next
             m_stTraceInfo = l_oSB.ToString().Substring(1)
 
@@ -197,6 +197,6 @@ Public NotInheritable Class WakeOnLanClient
     End Function
 
     Public Sub Send()
-        m_intSendResult = SendPacket(BuildMagicPacket(m_abyMagicPacket), m_oIPEndPoint)
+        m_intSendResult = SendPacket(BuildMagicPacket(m_abyMacAddress), m_oIPEndPoint)
     End Sub
 End Class
