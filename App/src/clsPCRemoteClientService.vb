@@ -96,7 +96,7 @@ Public NotInheritable Class WakeOnLanClient
     End Sub
 
     Public Sub New(ByVal p_intRemotePort As Integer)
-        If (p_intRemotePort >= 0) AndAlso (p_intRemotePort < 65535) Then
+        If (p_intRemotePort >= IPEndPoint.MinPort) AndAlso (p_intRemotePort < IPEndPoint.MaxPort) Then
             m_oIPEndPoint = New IPEndPoint(IPAddress.Broadcast, p_intRemotePort)
         Else
             m_oIPEndPoint = New IPEndPoint(IPAddress.Broadcast, 7)
