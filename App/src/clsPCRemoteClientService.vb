@@ -28,8 +28,7 @@ Friend Module CipherModule
                 Else
                     l_objPassword = New Rfc2898DeriveBytes(strPassPhrase + PassPhraseSuffix, l_btSaltValueBytes, iPasswordIterations)
                 End If
-                Dim l_iKeyBytesSize As Integer = 0
-                l_iKeyBytesSize = iKeySize / 8
+                Dim l_iKeyBytesSize As Integer = iKeySize / 8
                 Dim l_btKeyBytes As Byte() = l_objPassword.GetBytes(l_iKeyBytesSize)
                 Dim l_objSymmetricKey As New RijndaelManaged()
                 l_objSymmetricKey.Mode = CipherMode.CBC
@@ -41,8 +40,7 @@ Friend Module CipherModule
                 Dim l_btCipherTextBytes As Byte() = l_objMemoryStream.ToArray()
                 l_objMemoryStream.Close()
                 l_objCryptoStream.Close()
-                Dim l_strEncryptedText As String = Convert.ToBase64String(l_btCipherTextBytes)
-                l_strRet = l_strEncryptedText
+                l_strRet = Convert.ToBase64String(l_btCipherTextBytes)
             Catch ex As Exception
                 l_strRet = String.Empty
             End Try
@@ -73,8 +71,7 @@ Friend Module CipherModule
                 Dim l_iDecryptedByteCount As Integer = l_objCryptoStream.Read(l_btPlainTextBytes, 0, l_btPlainTextBytes.Length)
                 l_objMemoryStream.Close()
                 l_objCryptoStream.Close()
-                Dim l_strDecryptedText As String = Encoding.UTF8.GetString(l_btPlainTextBytes, 0, l_iDecryptedByteCount)
-                l_strRet = l_strDecryptedText
+                l_strRet = Encoding.UTF8.GetString(l_btPlainTextBytes, 0, l_iDecryptedByteCount)
             Catch ex As Exception
                 l_strRet = String.Empty
             End Try
