@@ -3,7 +3,6 @@ using System.Configuration;
 using Microsoft.VisualBasic;
 using System.Diagnostics;
 using System.Resources;
-using Microsoft.VisualBasic.CompilerServices;
 
 namespace misaRia.My {
     [global::System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "11.0.0.0")]
@@ -14,7 +13,7 @@ namespace misaRia.My {
         
         private static bool addedHandler;
         
-        private static object addedHandlerLockObject = global::System.Runtime.CompilerServices.RuntimeHelpers.GetObjectValue(new object());
+        private static object addedHandlerLockObject = new object();
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [global::System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Advanced)]
@@ -27,23 +26,13 @@ namespace misaRia.My {
         public static MySettings Default {
             get {
                 if ((addedHandler == false)) {
-                    object addedHandlerLockObject = misaRia.My.MySettings.addedHandlerLockObject;
-					ObjectFlowControl.CheckForSyncLockOnValueType(addedHandlerLockObject);
-					bool lockTaken = false;
-					try {
-						System.Threading.Monitor.Enter(addedHandlerLockObject, ref lockTaken);
+                    lock (addedHandlerLockObject) {
                         if ((addedHandler == false)) {
                             global::misaRia.My.MyProject.Application.Shutdown += AutoSaveSettings;
                             addedHandler = true;
                         }
-                    } finally {
-						// Release the monitor for the SyncLock block
-						if (lockTaken) {
-							lockTaken = false;
-							System.Threading.Monitor.Exit(addedHandlerLockObject);
-						}
-					}
-				}
+                    }
+                }
                 return defaultInstance;
             }
         }
